@@ -24,6 +24,8 @@ Public Class BP_Wzmoc
 
         Kontynuacja = True
         BP_Wybblachy.ShowDialog()
+        ' Under Mono a dialog that ends with Hide, as BP_Wybblachy's Dalej does, leaves this form disabled.
+        Me.Enabled = True
         If Not Kontynuacja Then Exit Sub
 
         ' the sheet's rows hold the thickness and its self-weight gk [kN/m2]; the JX file the inertia [cm4/m]

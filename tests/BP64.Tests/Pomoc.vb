@@ -10,8 +10,9 @@ Module Pomoc
         End Get
     End Property
 
-    ' two spans of 6 m, no self-weight, no laps, no loads
-    Public Const Belka2 As String = "2, 0, 0, 0, 1.35" & vbCrLf & "6000, 0, 0" & vbCrLf & "6000, 0, 0" & vbCrLf & "0" & vbCrLf & "0" & vbCrLf & "0" & vbCrLf & "0" & vbCrLf & "0"
+    ' Wzmoc.cfg: spans, cantilevers, Uw_cwl, GammaCwla; Lbw, GBtak, DWtak a span; Uzu a support; laps; loads.
+    ' Two spans of 6 m, no self-weight, no laps, no loads:
+    Public Const Belka2 As String = "2, 0, 0, 0, 1.35,  6000, 0, 0,  6000, 0, 0,  0, 0, 0,  0,  0"
 
     Sub Uruchom(ByVal cfg As String, ByVal test As Action)
         Dim blad As Exception = Nothing
@@ -40,14 +41,16 @@ Module Pomoc
         F.BP_Wzmoc.Show()
     End Sub
 
-    ' When the modal form shows, runs akcja and clicks the button it gives.
+    ' When the modal form shows (its message loop is idle), runs akcja and clicks the button it gives.
     Sub PrzyOtwarciu(ByVal okno As Form, ByVal akcja As Func(Of Button))
         Dim h As EventHandler = Nothing
         h = Sub(s, e)
-                RemoveHandler okno.Shown, h
-                akcja().PerformClick()
+                If okno.Visible Then
+                    RemoveHandler Application.Idle, h
+                    akcja().PerformClick()
+                End If
             End Sub
-        AddHandler okno.Shown, h
+        AddHandler Application.Idle, h
     End Sub
 
     ' J1 and J4: the sheet dialog opened from BP_Wzmoc and left with its Dalej; then Belkawz_dane is open (J6).
