@@ -77,11 +77,12 @@ Public Class SheetTests
     <Fact>
     Public Sub J5_Wroc_closes_the_dialog_and_BP_Wzmoc_stays()
         Uruchom(Belka2, Sub()
+                            Dim otwarte As Integer = Application.OpenForms.OfType(Of Belkawz_dane).Count
                             PrzyOtwarciu(F.BP_Wybblachy, Function() F.BP_Wybblachy.cmdWroc)
                             F.BP_Wzmoc.cmdDalej.PerformClick()
                             Assert.False(Kontynuacja)
                             Assert.True(F.BP_Wzmoc.Visible)
-                            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(o) TypeOf o Is Belkawz_dane)
+                            Assert.Equal(otwarte, Application.OpenForms.OfType(Of Belkawz_dane).Count)
                         End Sub)
     End Sub
 
