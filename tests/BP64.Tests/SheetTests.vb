@@ -7,13 +7,13 @@ Public Class SheetTests
     <Fact>
     Public Sub J1_Dalej_opens_the_sheet_dialog_with_the_unlicensed_sheets_and_the_GB_and_DW_lists()
         Uruchom(BelkaGBDW, Sub()
-                               Dim d As BP_Wybblachy = F.BP_Wybblachy, blachy(), grubosci(), gb(), dw() As String
+                               Dim d As BP_Wybblachy = F.BP_Wybblachy, blachy(), grubosci(), gb(), dw() As String, widoczne As Boolean
                                PrzyOtwarciu(d, Function()
                                                    blachy = d.icbBlachy.Items.Cast(Of String).ToArray()
                                                    grubosci = d.cmbGrubosci.Items.Cast(Of String).ToArray()
                                                    gb = d.cmbGrubosci2.Items.Cast(Of String).ToArray()
                                                    dw = d.cmbGrubosci3.Items.Cast(Of String).ToArray()
-                                                   Assert.True(d.cmbGrubosci2.Visible And d.cmbGrubosci3.Visible)
+                                                   widoczne = d.cmbGrubosci2.Visible And d.cmbGrubosci3.Visible
                                                    Return d.cmdWroc
                                                End Function)
                                F.BP_Wzmoc.cmdDalej.PerformClick()
@@ -21,6 +21,7 @@ Public Class SheetTests
                                Assert.Equal({"0.50", "0.63", "0.75", "0.88", "1.00"}, grubosci)
                                Assert.Equal({"0.50", "0.63", "0.75", "0.88", "1.00"}, gb)
                                Assert.Equal({"0.50"}, dw)
+                               Assert.True(widoczne)
                                Assert.Equal("Wybierz blachę i jej grubość [mm]", d.Label1.Text)
                            End Sub)
     End Sub
