@@ -34,6 +34,7 @@ Public Class BP_Wybblachy
             i += 1
             Naz_blach(i) = sr.ReadLine()
         Loop
+        sr.Close()
 
         ' For Jezyk outside 0..6, Teksto stays Nothing and LabelGB shows empty text.
         Select Case Jezyk
@@ -124,7 +125,7 @@ Public Class BP_Wybblachy
                     Next
 
                 Case 4
-                    license = 7
+                    license = 4
                     For i = 4 To 7
                         Do_wyboru(i - 3) = CStr(i)
                         icbBlachy.Items.Add(Naz_blach(i))
@@ -251,8 +252,8 @@ Public Class BP_Wybblachy
 
             If Wybr_tnr2 = 0 Then
                 ' With no earlier choice, the second entry is selected, which is the next thicker
-                ' sheet.
-                cmbGrubosci2.SelectedIndex = 1
+                ' sheet, or the only one when the main sheet is the thickest.
+                cmbGrubosci2.SelectedIndex = Math.Min(1, cmbGrubosci2.Items.Count - 1)
             Else
                 cmbGrubosci2.SelectedIndex = Wybr_tnr2 - Wybr_tnr
             End If

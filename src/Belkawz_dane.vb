@@ -62,8 +62,8 @@ Public Class Belkawz_dane
                     cmdOdNowa.Enabled = False
                 Else
                     ' A switch from mode 0 to mode 1 shifts every load up one slot to free slot 1
-                    ' for self-weight. The count is capped at 11, the same limit cmdDodajq
-                    ' enforces.
+                    ' for self-weight. The count is capped at 12, the slots the load arrays hold, one
+                    ' above the limit cmdDodajq enforces, so no load is lost.
                     If Uw_cwl_old <> Uw_cwl Then
                         For i = Ile_qc To 1 Step -1
                             q1c(i + 1) = q1c(i)
@@ -76,7 +76,7 @@ Public Class Belkawz_dane
                         Next i
 
                         Ile_qc = Ile_qc + 1
-                        If Ile_qc > 11 Then Ile_qc = 11
+                        If Ile_qc > 12 Then Ile_qc = 12
                     End If
                     q1c(1) = gk(Wybr_tnr)
                     q2c(1) = gk(Wybr_tnr)
@@ -229,15 +229,15 @@ Public Class Belkawz_dane
         i = Shell(Chr(34) & P1S & "\W98_prt.exe" & Chr(34) & " " & Chr(34) & P1S & "\W_KK.txt" & Chr(34), AppWinStyle.Hide, True, 10000)
 
         Obra = New IO.FileStream(P1S & "\$a1.emf", IO.FileMode.Open, IO.FileAccess.Read)
-        Picture1.Image = Image.FromStream(Obra)
+        Picture1.Image = New Bitmap(Image.FromStream(Obra))
         Obra.Close()
 
     End Sub
 
     Private Sub cmdDodajq_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDodajq.Click
 
-        ' 11 is the slot limit; at the limit a message of style 11 is shown instead.
-        If Ile_qc = 11 Then
+        ' 11 is the slot limit; at or above the limit a message of style 11 is shown instead.
+        If Ile_qc >= 11 Then
             DL14Styl = 11              'Maks_ilosc obciazen czastkowych
             BP_DL14.Show()
         Else

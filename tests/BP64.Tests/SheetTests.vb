@@ -24,6 +24,13 @@ Public Class SheetTests
                                Assert.True(widoczne)
                                Assert.Equal("Wybierz blachę i jej grubość [mm]", d.Label1.Text)
                            End Sub)
+        ' the thickest sheet kept as the main one, with no earlier GB choice: GB offers it alone
+        Uruchom(BelkaGBDW, Sub()
+                               Wybr_tnr = 5
+                               Do_obciazen()
+                               Assert.Equal({5, 5}, {Wybr_tnr, Wybr_tnr2})
+                               Assert.Equal("1.00", Grub2)
+                           End Sub)
     End Sub
 
     <Fact>
