@@ -246,7 +246,7 @@ Public Class BP_Wybblachy
             cmbGrubosci2.Items.Clear()
             For i As Integer = Wybr_tnr To Ile_trob
 
-                Dim ss As String = Format(tlok(CInt(i)), "0.00")
+                Dim ss As String = Format(tlok(i), "0.00")
                 cmbGrubosci2.Items.Add(ss)
             Next i
 
@@ -290,7 +290,7 @@ Public Class BP_Wybblachy
             ' thickness k + 1.
             For i As Integer = 1 To Wybr_tnr
 
-                Dim ss As String = Format(tlok(CInt(i)), "0.00")
+                Dim ss As String = Format(tlok(i), "0.00")
                 cmbGrubosci3.Items.Add(ss)
             Next i
 
@@ -488,7 +488,7 @@ Public Class BP_Wybblachy
 
             For i = indexGB To Ile_trob
 
-                Dim ss As String = Format(tlok(CInt(i)), "0.00")
+                Dim ss As String = Format(tlok(i), "0.00")
                 cmbGrubosci2.Items.Add(ss)
             Next i
 
@@ -507,7 +507,7 @@ Public Class BP_Wybblachy
 
             For i = 1 To indexGB
 
-                Dim ss As String = Format(tlok(CInt(i)), "0.00")
+                Dim ss As String = Format(tlok(i), "0.00")
                 cmbGrubosci3.Items.Add(ss)
             Next i
 
