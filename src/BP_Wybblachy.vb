@@ -518,7 +518,7 @@ Public Class BP_Wybblachy
         'end DW
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelGB.Click
+    Private Sub LabelGB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelGB.Click
 
     End Sub
 
