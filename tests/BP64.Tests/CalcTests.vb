@@ -10,6 +10,7 @@ Public Class CalcTests
 
     ' Nodes of Dostat.cfg (number, x in m, support code, inertia) and one load q1, q2, x1, x2 (mm) through the calculation.
     Private Sub Licz(ByVal dostat As String, ByVal obc As String)
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Configs")
         IO.File.WriteAllText(Application.StartupPath & "\Configs\Dostat.cfg", dostat.Replace("|", vbCrLf))
         IO.File.WriteAllText(Application.StartupPath & "\Configs\LoadsK.cfg", "0 1 0, 0, 0, 0, 0, 0, 0, 0, 0, 1, " & obc)
         Array.Clear(GBtak, 0, 9) : Array.Clear(DWtak, 0, 9)
