@@ -1,4 +1,4 @@
-' J11: Belkawz_dane's Dalej computes the beam; the rules of the calculation against hand results.
+' Belkawz_dane's Dalej computes the beam; the rules of the calculation against hand results.
 Public Class CalcTests
 
     ' Dalej, with the diagrams closed on their button and yes to the question of the results.
@@ -27,7 +27,7 @@ Public Class CalcTests
 
     ' q = 2 kN/m2 over two spans of L = 6 m: support moment q L^2/8 = 9, reactions 3/8 q L = 4.5 and 10/8 q L = 15
     <Fact>
-    Public Sub J11_Dalej_computes_two_equal_spans_as_by_hand_and_shows_the_results()
+    Public Sub Dalej_computes_two_equal_spans_as_by_hand_and_shows_the_results()
         Uruchom(Belka2.Substring(0, Belka2.Length - 1) & "1, 2, 2, 0, 12, 1.5", _
                 Sub()
                     Do_obciazen()
@@ -75,7 +75,7 @@ Public Class CalcTests
     End Sub
 
     <Fact>
-    Public Sub J11_without_a_load_shows_BP_DL14_of_style_14()
+    Public Sub Dalej_without_a_load_shows_BP_DL14_of_style_14()
         Uruchom(Belka2, Sub()
                             Do_obciazen()
                             PrzyOtwarciu(F.Belka_qc, Function() F.Belka_qc.cmdAnuluj)

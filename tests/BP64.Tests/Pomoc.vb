@@ -53,7 +53,7 @@ Module Pomoc
         AddHandler Application.Idle, h
     End Sub
 
-    ' J1 and J4: the sheet dialog opened from BP_Wzmoc and left with its Dalej; then Belkawz_dane is open (J6).
+    ' The sheet dialog opened from BP_Wzmoc and left with its Dalej; then Belkawz_dane is open.
     Sub Do_obciazen()
         PrzyOtwarciu(F.BP_Wybblachy, Function() F.BP_Wybblachy.cmdDalej)
         F.BP_Wzmoc.cmdDalej.PerformClick()

@@ -1,11 +1,11 @@
-' J1 to J6 and J10: the sheet dialog opened from BP_Wzmoc, and Belkawz_dane after it.
+' The sheet dialog opened from BP_Wzmoc, and Belkawz_dane after it.
 Public Class SheetTests
 
     ' span 1 with the thicker sheet (GBtak), span 2 with a second layer (DWtak)
     Const BelkaGBDW As String = "2, 0, 0, 0, 1.35,  6000, 1, 0,  6000, 0, 1,  0, 0, 0,  0,  0"
 
     <Fact>
-    Public Sub J1_Dalej_opens_the_sheet_dialog_with_the_unlicensed_sheets_and_the_GB_and_DW_lists()
+    Public Sub Dalej_opens_the_sheet_dialog_with_the_unlicensed_sheets_and_the_GB_and_DW_lists()
         Uruchom(BelkaGBDW, Sub()
                                Dim d As BP_Wybblachy = F.BP_Wybblachy, blachy(), grubosci(), gb(), dw() As String, widoczne As Boolean
                                PrzyOtwarciu(d, Function()
@@ -34,7 +34,7 @@ Public Class SheetTests
     End Sub
 
     <Fact>
-    Public Sub J2_J3_another_sheet_reloads_its_thicknesses_and_another_thickness_rebuilds_GB_and_DW()
+    Public Sub Another_sheet_reloads_its_thicknesses_and_another_thickness_rebuilds_GB_and_DW()
         Uruchom(BelkaGBDW, Sub()
                                Dim d As BP_Wybblachy = F.BP_Wybblachy, grubosci(), gb(), dw() As String
                                PrzyOtwarciu(d, Function()
@@ -55,7 +55,7 @@ Public Class SheetTests
 
     ' Sheet 1 has a B2gammaP file, sheet 2 has none: then all three factors are 1.
     <Fact>
-    Public Sub J4_Dalej_keeps_the_choice_and_reads_IdentS_VRRd_and_gammaP()
+    Public Sub Dalej_keeps_the_choice_and_reads_IdentS_VRRd_and_gammaP()
         Uruchom(BelkaGBDW, Sub()
                                Dim d As BP_Wybblachy = F.BP_Wybblachy
                                PrzyOtwarciu(d, Function()
@@ -83,7 +83,7 @@ Public Class SheetTests
     End Sub
 
     <Fact>
-    Public Sub J5_Wroc_closes_the_dialog_and_BP_Wzmoc_stays()
+    Public Sub Wroc_closes_the_dialog_and_BP_Wzmoc_stays()
         Uruchom(Belka2, Sub()
                             Dim otwarte As Integer = Application.OpenForms.OfType(Of Belkawz_dane).Count
                             PrzyOtwarciu(F.BP_Wybblachy, Function() F.BP_Wybblachy.cmdWroc)
@@ -95,7 +95,7 @@ Public Class SheetTests
     End Sub
 
     <Fact>
-    Public Sub J6_after_the_dialog_Belkawz_dane_shows_the_beam_with_the_sheet_values()
+    Public Sub After_the_dialog_Belkawz_dane_shows_the_beam_with_the_sheet_values()
         Uruchom(Belka2, Sub()
                             Do_obciazen()
                             Assert.Equal({0.051F, 0.0643F, 0.0765F, 0.0898F, 0.1021F}, gk.Skip(1).Take(5).ToArray())
@@ -115,7 +115,7 @@ Public Class SheetTests
     End Sub
 
     <Fact>
-    Public Sub J10_Wroc_shows_BP_Wzmoc_again_and_its_Dalej_opens_the_dialog_again()
+    Public Sub Wroc_shows_BP_Wzmoc_again_and_its_Dalej_opens_the_dialog_again()
         Uruchom(Belka2, Sub()
                             Do_obciazen()
                             F.Belkawz_dane.cmdWroc.PerformClick()
